@@ -16,7 +16,7 @@ Module ModuleList
 
         Dim module0 As System.Diagnostics.ProcessModule = Process.MainModule    ' aka App. EXE
         Dim exePath As String = module0.FileName
-        Dim exeDir As String = exePath.Substring(0, exePath.LastIndexOf("\"))
+        Dim exeDir As String = exePath.Substring(0, exePath.LastIndexOf(Path.DirectorySeparatorChar))
 
         If Trim(exePath) <> "" Then
             Retval &= FormatFI(exePath, File.GetLastWriteTime(module0.FileName), module0.FileVersionInfo.ProductVersion)
@@ -32,7 +32,7 @@ Module ModuleList
             ' Only assemblies whose folder path contains the EXE folder, compared without case,
             ' are listed. For example, with the EXE in C:\App, C:\App\Lib\x.dll is kept and GAC
             ' assemblies are skipped.
-            If Not File.Exists(assem.Location) OrElse (InStr(assem.Location.Substring(0, assem.Location.LastIndexOf("\")), exeDir, CompareMethod.Text) <= 0) Then Continue For
+            If Not File.Exists(assem.Location) OrElse (InStr(assem.Location.Substring(0, assem.Location.LastIndexOf(Path.DirectorySeparatorChar)), exeDir, CompareMethod.Text) <= 0) Then Continue For
 
             Retval &= FormatFI(assem.Location, File.GetLastWriteTime(assem.Location), FileVersionInfo.GetVersionInfo(assem.Location).ProductVersion)
         Next

@@ -21,7 +21,7 @@ Friend Module UI
   ''' still open after 30 seconds, closes every form and fails the test.
   ''' </summary>
   Sub Run(Start As Action, ParamArray Steps() As FormStep)
-    Dim Failure As Exception = Nothing, Index = 0
+    Dim Failure As Exception = Nothing, Index = 0, Seen As New HashSet(Of Form)
     Dim Worker As New Thread(
       Sub()
         Dim Began = Date.Now
@@ -39,6 +39,7 @@ Friend Module UI
               ElseIf Index < Steps.Length AndAlso Top.GetType().Name = Steps(Index).FormType Then
                 Dim Current = Steps(Index)
                 Index += 1
+                Seen.Add(Top)
                 Top.BeginInvoke(Sub()
                                   Try
                                     Current.Act(Top)
@@ -55,6 +56,10 @@ Friend Module UI
             Failure = ex
           End Try
         End Using
+        ' Mono's forms that are left to the finalizer throw there, on a thread without their fonts.
+        For Each Form In Seen
+          Form.Dispose()
+        Next
       End Sub)
     Worker.SetApartmentState(ApartmentState.STA)
     Worker.Start()
