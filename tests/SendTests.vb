@@ -51,15 +51,6 @@ Public Class SendTests
                                End Sub)
   End Function
 
-  Private Shared Function Message(Expected As String) As FormStep
-    Return OnForm("MessageBoxForm", Sub(Box)
-                                      Assert.Contains(Expected, MessageText(Box))
-                                      Box.Close()
-                                    End Sub)
-  End Function
-
-  Private Shared ReadOnly Cancel As FormStep = OnForm("frmReport", Sub(Form) CType(Form, frmReport).cmdCancel.PerformClick())
-
   <Fact>
   Sub SaadaPostsTheReportWithItsLogTailAndModuleList()
     StartService()

@@ -68,6 +68,17 @@ Friend Module UI
     Assert.Equal(Steps.Length, Index)
   End Sub
 
+  ''' <summary>Checks that a message box shows the expected text, then closes it.</summary>
+  Function Message(Expected As String) As FormStep
+    Return OnForm("MessageBoxForm", Sub(Box)
+                                      Assert.Contains(Expected, MessageText(Box))
+                                      Box.Close()
+                                    End Sub)
+  End Function
+
+  ''' <summary>Presses Katkesta on the report dialog.</summary>
+  Friend ReadOnly Cancel As FormStep = OnForm("frmReport", Sub(Form) CType(Form, frmReport).cmdCancel.PerformClick())
+
   ''' <summary>The text of a message box; Mono's message box form keeps it in a private field.</summary>
   Function MessageText(Box As Form) As String
     Return String.Join(vbLf, From Field In Box.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
