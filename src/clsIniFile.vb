@@ -22,16 +22,16 @@ Namespace Global.Mellaria.SAF.SAFShared
         Return Lines(Index).Substring(Lines(Index).IndexOf("="c) + 1).Trim()
       End Get
       Set(NewValue As String)
-        Dim Lines = ReadLines(), SectionEnd As Integer
+        Dim Lines = ReadLines(), SectionEnd As Integer, Entry = Key & "=" & NewValue
         Dim SectionName = If(Section = "", Me.Section, Section)
         Dim Index = FindKey(Lines, SectionName, Key, SectionEnd)
         If Index >= 0 Then
-          Lines(Index) = Key & "=" & NewValue
+          Lines(Index) = Entry
         ElseIf SectionEnd >= 0 Then
-          Lines.Insert(SectionEnd, Key & "=" & NewValue)
+          Lines.Insert(SectionEnd, Entry)
         Else
           Lines.Add("[" & SectionName & "]")
-          Lines.Add(Key & "=" & NewValue)
+          Lines.Add(Entry)
         End If
         File.WriteAllLines(FileName, Lines)
       End Set

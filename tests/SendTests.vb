@@ -1,6 +1,5 @@
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Text.RegularExpressions
 Imports System.Threading
 Imports Newtonsoft.Json.Linq
 

@@ -39,10 +39,8 @@ Namespace Microsoft.Reporting.WinForms
 
     Public ReadOnly Property LocalReport As New LocalReport
     Public Property ZoomMode As ZoomMode
-    Private mDisplayMode As DisplayMode
 
     Public Sub SetDisplayMode(Mode As DisplayMode)
-      mDisplayMode = Mode
     End Sub
 
     ''' <summary>
