@@ -48,7 +48,7 @@ Module ModuleList
         Return Retval
 
 OnErr:
-        Return FillModuleListNT
+        Return Retval
     End Function
 
     Public Function GetModuleList(ByRef PID As Integer) As String

@@ -57,6 +57,7 @@ Public Class SAFBugReport
         With BR
             .ErrInfo = Me    'piisab sellest loll
             .ShowDialog()
+            .Dispose()
         End With
         ' Returns True whatever way the dialog was closed.
         Return True

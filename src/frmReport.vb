@@ -356,13 +356,13 @@ PostError:
             strResponse = reader.ReadToEnd()
             s.Close()
         End Using
-        httpresp.Close()
 
         If httpresp.StatusCode = HttpStatusCode.OK Then
             MsgBox("Vearaport edukalt saadetud", MsgBoxStyle.Information)
         Else
             MsgBox("Vearapordi saatmisel tekkis viga:" & vbNewLine & strResponse, MsgBoxStyle.Exclamation)
         End If
+        httpresp.Close()
 
         Err.Clear()
 PostError:
@@ -451,6 +451,7 @@ PostError:
 
         frmRpt.clsBugReportDataBindingSource.DataSource = me_Data
         frmRpt.ShowDialog(Me)
+        frmRpt.Dispose()
         me_Data = Nothing
         me_Report = Nothing
 
