@@ -185,7 +185,6 @@ Friend Class frmReport
 	Private Sub cmdSend_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSend.Click
 		Dim Body As String
 		Dim sSubject As String
-		Dim sFrom As String
 
         Dim sVersion As String
 
@@ -218,8 +217,7 @@ Friend Class frmReport
         Else
             sVersion = "7"
         End If
-		sFrom = "SAF " & sVersion & " " & me_Err.UIType & " Probleem"
-        sSubject = sFrom
+		sSubject = "SAF " & sVersion & " " & me_Err.UIType & " Probleem"
 
 
         Me.Cursor = Cursors.WaitCursor
@@ -397,7 +395,6 @@ PostError:
 	Private Sub cmdPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrint.Click
 		On Error GoTo QuickExit
 		Dim frmRpt As frmBugReport
-		Dim sTitle As String
 		Dim sCaption As String
         Dim sVersion As String
 
@@ -413,8 +410,7 @@ PostError:
         Else
             sVersion = "7"
         End If
-		sTitle = "SAF " & sVersion & " " & me_Err.UIType & " Probleem"
-		sCaption = sTitle
+		sCaption = "SAF " & sVersion & " " & me_Err.UIType & " Probleem"
 
         me_Data = New clsBugReportData
 
