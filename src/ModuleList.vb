@@ -14,12 +14,12 @@ Module ModuleList
         Dim Process As System.Diagnostics.Process = System.Diagnostics.Process.GetProcessById(PID)
         If Process Is Nothing Then Return ""
 
-        Dim module0 As System.Diagnostics.ProcessModule = Process.MainModule    ' aka App. EXE
-        Dim exePath As String = module0.FileName
+        Dim mainModule As System.Diagnostics.ProcessModule = Process.MainModule    ' aka App. EXE
+        Dim exePath As String = mainModule.FileName
         Dim exeDir As String = exePath.Substring(0, exePath.LastIndexOf(Path.DirectorySeparatorChar))
 
         If Trim(exePath) <> "" Then
-            Retval &= FormatFI(exePath, File.GetLastWriteTime(module0.FileName), module0.FileVersionInfo.ProductVersion)
+            Retval &= FormatFI(exePath, File.GetLastWriteTime(mainModule.FileName), mainModule.FileVersionInfo.ProductVersion)
         End If
 
         ' add .net references 1st - first unique only, then specific ones from same root dir
@@ -28,7 +28,7 @@ Module ModuleList
             If assem.IsDynamic Then Continue For
 
             exePath = assem.Location
-            If exePath = module0.FileName Then Continue For
+            If exePath = mainModule.FileName Then Continue For
             ' Only assemblies whose folder path contains the EXE folder, compared without case,
             ' are listed. For example, with the EXE in C:\App, C:\App\Lib\x.dll is kept and GAC
             ' assemblies are skipped.
@@ -41,7 +41,7 @@ Module ModuleList
         For Each myMod As ProcessModule In Process.Modules
             exePath = myMod.FileName
             ' The main module was already written as the first line.
-            If exePath = module0.FileName Then Continue For
+            If exePath = mainModule.FileName Then Continue For
 
             Retval &= FormatFI(exePath, File.GetLastWriteTime(myMod.FileName), myMod.FileVersionInfo.ProductVersion)
         Next
@@ -52,10 +52,7 @@ OnErr:
     End Function
 
     Public Function GetModuleList(ByRef PID As Integer) As String
-        Dim FModuleList As String
-
-        FModuleList = FillModuleListNT(PID)
-        GetModuleList = FModuleList
+        GetModuleList = FillModuleListNT(PID)
     End Function
 
     Private Function FormatFI(ByRef fName As String, ByVal FDate As Date, ByRef FVersion As String) As String
